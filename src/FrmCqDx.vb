@@ -1,0 +1,181 @@
+Option Strict Off
+Option Explicit On
+Imports System.Text.RegularExpressions
+
+Public Class frmCqDx
+
+  Private Sub frmCqDx_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    Me.Text = "AWARD - CQ DX"
+    gridTotal.Item(0, 0).Value = "TOTAL WORKED"
+
+  End Sub
+  Private Sub CqDxCount(ByVal mode As String)
+
+    Dim countryCqDxArray As System.Collections.Generic.KeyValuePair(Of String, String)
+    countryCqDxArray = New KeyValuePair(Of String, String)
+    Dim countryCqDx As System.Collections.Generic.Dictionary(Of String, String).Enumerator
+    Dim exprCqDx As Regex = Nothing
+    Dim upperBoundEQslDbLines As Integer = 0
+    Dim dbLineIndex As Integer = 0
+    Dim bandIndex As Integer = 0
+    Dim varAllField As String
+    Dim comptageFone As Boolean = False
+    Dim cpt As Integer = 0
+    Dim workedCountry As ArrayList = New ArrayList
+
+
+    Me.Cursor = Cursors.WaitCursor
+
+
+    ' Clear the grid
+    grdCqDx.RowCount = 0
+
+    Try
+      countryCqDx = Glob.lstCountry.GetEnumerator
+
+      While countryCqDx.MoveNext
+        countryCqDxArray = countryCqDx.Current
+        ' The current country is always the last row added, which is why the band mark goes into
+        ' row Rows.Count - 1.
+        grdCqDx.Rows.Add(countryCqDxArray.Key.ToString) ' Add country to grid
+
+        ' Only count country not deleted
+        If countryCqDxArray.Key.ToString.Contains("[deleted]") = False Then
+          cpt = cpt + 1
+        End If
+        ' Each country's value is used as a regular expression against field 0 of every archive
+        ' line, so one line can mark more than one country.
+        exprCqDx = New Regex(countryCqDxArray.Value.Trim)
+
+
+        ' Boucle on all lines of the archive
+        For dbLineIndex = 0 To Glob.eQslArchiveListFields.GetUpperBound(0) - 1
+          If exprCqDx.IsMatch(Glob.eQslArchiveListFields(dbLineIndex, 0)) Then
+            ' get the grid column of the band
+            varAllField = Glob.eQslArchiveListFields(dbLineIndex, 3).ToUpper
+            ' Band index is the grid column: 1 for 160M through 11 for 2M, in the same order as
+            ' col160..col2; column 0 holds the country.
+            If varAllField = "160M" Then
+              bandIndex = 1
+            ElseIf varAllField = "80M" Then
+              bandIndex = 2
+            ElseIf varAllField = "40M" Then
+              bandIndex = 3
+            ElseIf varAllField = "30M" Then
+              bandIndex = 4
+            ElseIf varAllField = "20M" Then
+              bandIndex = 5
+            ElseIf varAllField = "17M" Then
+              bandIndex = 6
+            ElseIf varAllField = "15M" Then
+              bandIndex = 7
+            ElseIf varAllField = "12M" Then
+              bandIndex = 8
+            ElseIf varAllField = "10M" Then
+              bandIndex = 9
+            ElseIf varAllField = "6M" Then
+              bandIndex = 10
+            ElseIf varAllField = "2M" Then
+              bandIndex = 11
+            Else
+              ' Any band outside these eleven stops the whole count here, before the totals grid
+              ' is refreshed.
+              MessageBox.Show("Band Not Found", "ERROR from CalculationDxcc")
+              Exit Sub
+            End If
+
+            comptageFone = False
+
+            ' For CW
+            If mode = "CW" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "CW" Then
+              comptageFone = True
+            End If
+
+            ' For PHONE
+            If mode = "PHONE" And (Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "SSB" Or Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "LSB" Or Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "USB") Then
+              comptageFone = True
+            End If
+
+            ' For DIGITAL
+            If mode = "DIGITAL" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "CW" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "SSB" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "LSB" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "USB" Then
+              comptageFone = True
+            End If
+
+            ' for MIXED
+            If comptageFone = False And mode = "MIXED" Then
+              comptageFone = True
+            End If
+
+            If comptageFone = True Then
+              ' put C (worked) for argument in column index
+              grdCqDx.Item(bandIndex, grdCqDx.Rows.Count - 1).Value = "C"
+
+              ' Deleted countries still get their band marks but never count as worked, and the
+              ' Contains check counts each country once however many lines match.
+              If countryCqDxArray.Key.ToString.Contains("[deleted]") = False And workedCountry.Contains(countryCqDxArray.Key.ToString) = False Then
+                workedCountry.Add(countryCqDxArray.Key.ToString)
+              End If
+            End If
+
+          End If ' End Regex
+        Next ' End boucle 2
+      End While 'End boucle 1
+    Finally
+      ' Finally also runs when the unknown-band branch leaves with Exit Sub.
+      countryCqDx.Dispose()
+    End Try
+
+    gridTotalCount(cpt, workedCountry.Count)
+    Me.Cursor = Cursors.Default
+
+  End Sub
+
+  Private Sub gridTotalCount(ByVal totalCountryCqDx As Integer, ByVal totalWorkedCountry As Integer)
+
+    Dim haveTotal As Integer = 0
+    Dim columnIndex As Integer = 0
+
+    For columnIndex = 1 To 11
+      For rowIndex As Integer = 1 To grdCqDx.Rows.Count - 1
+        If grdCqDx.Item(columnIndex, rowIndex).Value = "C" Then
+          haveTotal = haveTotal + 1
+        End If
+      Next
+      ' Totals sit one column to the right because column 1 holds the Valid/Worked text; for
+      ' example, band column 1 (160) goes to colT160 at index 2.
+      gridTotal.Item(columnIndex + 1, 0).Value = haveTotal
+      haveTotal = 0
+    Next
+
+    ' For example, 340 countries not deleted and 120 worked show "Valid/Worked: 340/120".
+    gridTotal.Item(1, 0).Value = "Valid/Worked: " & totalCountryCqDx & "/" & totalWorkedCountry
+
+  End Sub
+
+  Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Me.Close()
+
+  End Sub
+
+  Private Sub btnMixed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMixed.Click
+    CqDxCount("MIXED")
+
+  End Sub
+
+  Private Sub btnCw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCw.Click
+    CqDxCount("CW")
+
+  End Sub
+
+  Private Sub btnPhone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPhone.Click
+    CqDxCount("PHONE")
+
+  End Sub
+
+  Private Sub btnDigital_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDigital.Click
+    CqDxCount("DIGITAL")
+
+  End Sub
+
+End Class

@@ -1,0 +1,65 @@
+Public Class frmInputPeriod
+    Private Sub frmInpuPeriod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Any close other than Ok leaves "Cancel" in Tag, so closing the window counts as a
+        ' cancel.
+        Me.Tag = "Cancel"
+        mtbEndPeriod.Text = Now.Date
+    End Sub
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.Tag = "Cancel"
+        Me.Close()
+    End Sub
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+
+        Dim arr() As String = Nothing
+        ' Both fields blank means empty periods, which means no filter.
+        If Not mtbStartPeriod.MaskFull And Not mtbEndPeriod.MaskFull Then
+            Glob.StartPeriod = String.Empty
+            Glob.EndPeriod = String.Empty
+            Me.Tag = "Ok"
+            Me.Close()
+            Exit Sub
+        End If
+        If Not mtbStartPeriod.MaskFull Then
+            ' A blank start falls back to this fixed earliest date. Day and month are both 01, so
+            ' it reads the same in either order.
+            Glob.StartPeriod = "01/01/1900"
+            arr = Split(mtbEndPeriod.Text, "/")
+            ' Swaps the first two fields, e.g. "03/25/2024" becomes "25/03/2024".
+            Glob.EndPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
+            Me.Tag = "Ok"
+            Me.Close()
+            Exit Sub
+        End If
+        If Not mtbEndPeriod.MaskFull Then
+            arr = Split(mtbStartPeriod.Text, "/")
+            Glob.StartPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
+            ' A blank end means until today.
+            mtbEndPeriod.Text = Now.Date
+            arr = Split(mtbEndPeriod.Text, "/")
+
+            Glob.EndPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
+            Me.Tag = "Ok"
+            Me.Close()
+            Exit Sub
+        End If
+        If CDate(mtbStartPeriod.Text) > CDate(mtbEndPeriod.Text) Then
+            MessageBox.Show("Attention start can not be greater than the end", "ERROR")
+            Glob.StartPeriod = String.Empty
+            Glob.EndPeriod = String.Empty
+            Me.Tag = "Cancel"
+            Me.Close()
+            Exit Sub
+        End If
+        arr = Split(mtbStartPeriod.Text, "/")
+        Glob.StartPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
+        arr = Split(mtbEndPeriod.Text, "/")
+        Glob.EndPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
+        Me.Tag = "Ok"
+        Me.Close()
+    End Sub
+
+    Private Sub frmInputPeriod_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        Me.CenterToParent()
+    End Sub
+End Class
