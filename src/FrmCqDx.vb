@@ -137,7 +137,7 @@ Public Class frmCqDx
     Dim columnIndex As Integer = 0
 
     For columnIndex = 1 To 11
-      For rowIndex As Integer = 1 To grdCqDx.Rows.Count - 1
+      For rowIndex As Integer = 0 To grdCqDx.Rows.Count - 1
         If grdCqDx.Item(columnIndex, rowIndex).Value = "C" Then
           haveTotal = haveTotal + 1
         End If

@@ -316,8 +316,10 @@ Public Class frmMain
                 ' data(0) to data(4) are State, County, Prefix, CQ, IOTA as btnSave_Click writes
                 ' them; a value holding "_" would shift the fields.
                 data = Glob.LogeQslcc(str).Split("_")
-                cmbStateId.SelectedItem = data(0)
-                cmbCounties.SelectedItem = data(1)
+                ' "*" is in neither list: the selection stays at the empty row, as .NET leaves it
+                ' for an item not in the list (Mono would clear it).
+                If cmbStateId.Items.Contains(data(0)) Then cmbStateId.SelectedItem = data(0)
+                If cmbCounties.Items.Contains(data(1)) Then cmbCounties.SelectedItem = data(1)
 
                 If data(2) <> "*" Then
                     txtPrefix.Text = data(2)
@@ -715,7 +717,8 @@ Public Class frmMain
 
         If pMetodo Then
 
-            bitmap1 = New Bitmap(pFile)
+            ' GDI+ takes the path as it is: the "\" joins become the system's separator.
+            bitmap1 = New Bitmap(pFile.Replace("\", Path.DirectorySeparatorChar))
 
             ' To avoid file-locking issues, copy the bitmap  
             ' to a new one, and discard the original.  
@@ -1150,13 +1153,13 @@ Public Class frmMain
             For Each objFile As FileInfo In New DirectoryInfo(Glob.pathDireQsl).GetFiles("*.*", SearchOption.TopDirectoryOnly)
 
                 ' add these to a listbox 
-                If objFile.ToString.EndsWith(".PNG") Or objFile.ToString.EndsWith(".png") Then
+                If objFile.Name.EndsWith(".PNG") Or objFile.Name.EndsWith(".png") Then
                     ' Only ".PNG" and ".png" pass; names are stored upper-case, which the ".PNG"
                     ' keys built from grid cells rely on.
-                    eQslArchiveList.Add(objFile.ToString.ToUpper)
-                    lstSelecteQsl.Add(objFile.ToString.ToUpper)
+                    eQslArchiveList.Add(objFile.Name.ToUpper)
+                    lstSelecteQsl.Add(objFile.Name.ToUpper)
 
-                    file2.WriteLine(objFile.ToString.ToUpper)
+                    file2.WriteLine(objFile.Name.ToUpper)
 
                 End If
 
@@ -1229,8 +1232,11 @@ Public Class frmMain
                         data(4) = data(4).Substring(0, data(4).LastIndexOf("."))
 
                         ' Element order call, date, UTC, band, mode matches the columns colCall to
-                        ' colMode.
-                        gridQso.Rows().Add(data)
+                        ' colMode. The row gets its values before it is added: adding the first
+                        ' row selects it, and SelectionChanged reads the cells.
+                        Dim row As New DataGridViewRow
+                        row.CreateCells(gridQso, data)
+                        gridQso.Rows().Add(row)
                         data = Nothing
                     End If
                 End If
@@ -1485,10 +1491,10 @@ Public Class frmMain
                 Exit Sub
             End If
 
-            If objFile.ToString.EndsWith(".png") Or objFile.ToString.EndsWith(".PNG") Then
+            If objFile.Name.EndsWith(".png") Or objFile.Name.EndsWith(".PNG") Then
 
                 ' pathDireQsl must end with "\" since the file name is appended directly.
-                Rename(Glob.pathDireQsl & objFile.ToString, Glob.pathDireQsl & objFile.ToString.ToUpper)
+                Rename(Glob.pathDireQsl & objFile.Name, Glob.pathDireQsl & objFile.Name.ToUpper)
 
 
             End If
