@@ -7,6 +7,8 @@ Public Class frmCqDx
   Private Sub frmCqDx_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     Me.Text = "AWARD - CQ DX"
+    ' Row 0 of the totals must be a row of its own: Mono keeps no value set in the new-row line.
+    gridTotal.Rows.Add()
     gridTotal.Item(0, 0).Value = "TOTAL WORKED"
 
   End Sub

@@ -234,7 +234,8 @@ Public Class frmMain
         sw.Flush()
         sw.Close()
 
-        Application.Exit()
+        ' Closing the main window ends the program (My.Application shuts down after the main form
+        ' closes); Application.Exit here would raise this event again, endlessly under Mono.
 
     End Sub
 
@@ -1491,7 +1492,9 @@ Public Class frmMain
                 Exit Sub
             End If
 
-            If objFile.Name.EndsWith(".png") Or objFile.Name.EndsWith(".PNG") Then
+            ' A name already upper-case is left as it is: renaming a file to its own name fails
+            ' where names are case-sensitive.
+            If (objFile.Name.EndsWith(".png") Or objFile.Name.EndsWith(".PNG")) And objFile.Name <> objFile.Name.ToUpper Then
 
                 ' pathDireQsl must end with "\" since the file name is appended directly.
                 Rename(Glob.pathDireQsl & objFile.Name, Glob.pathDireQsl & objFile.Name.ToUpper)
