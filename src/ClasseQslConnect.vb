@@ -28,19 +28,22 @@ Public Class ClasseQslConnect
             End If
 
             If Not userMultiple = "" Then
-                urlDownloadSite = "https://www.eqsl.cc/qslcard/DownloadInBox.cfm?&UserName=" & userName & "&Password=" & userPassword & "&QTHNickname=" & userMultiple & sPeriod & ePeriod
+                urlDownloadSite = urleQsl & "/qslcard/DownloadInBox.cfm?&UserName=" & userName & "&Password=" & userPassword & "&QTHNickname=" & userMultiple & sPeriod & ePeriod
             Else
-                urlDownloadSite = "https://www.eqsl.cc/qslcard/DownloadInBox.cfm?&UserName=" & userName & "&Password=" & userPassword & sPeriod & ePeriod
+                urlDownloadSite = urleQsl & "/qslcard/DownloadInBox.cfm?&UserName=" & userName & "&Password=" & userPassword & sPeriod & ePeriod
             End If
 
             strFile = New StreamReader(webc.OpenRead(urlDownloadSite))
             textLine = reg_text.Match(strFile.ReadToEnd()).ToString
+            ' Closed once read: the error return below would leave its connection taken, and two
+            ' taken connections make the next download wait until it times out.
+            strFile.Close()
 
             If textLine = String.Empty Then
                 Return "Error to download file Adif from eQsl.cc, check period date"
             End If
 
-            urlAdifFile = "https://www.eqsl.cc/qslcard/" & textLine
+            urlAdifFile = urleQsl & "/qslcard/" & textLine
             webc.DownloadFile(urlAdifFile, PathService & "\eQslAdif.txt")
 
         Catch ex As WebException
@@ -60,7 +63,7 @@ Public Class ClasseQslConnect
 
     Function GetLinkeQsl(ByVal user As String, ByVal pass As String, ByVal pathFile As String) As String
 
-        Dim strBase As String = "https://www.eqsl.cc/qslcard/GeteQSL.cfm?Username=" & user & "&Password=" & pass
+        Dim strBase As String = urleQsl & "/qslcard/GeteQSL.cfm?Username=" & user & "&Password=" & pass
         Dim requestUrl As HttpWebRequest = Nothing
         Dim responseHttp As HttpWebResponse = Nothing
         Dim ReadString As String = String.Empty
@@ -105,9 +108,9 @@ Public Class ClasseQslConnect
             End If
 
 
-            eQslLink = "https://www.eQsl.cc" & link_reg.Match(ReadString).ToString
+            eQslLink = urleQsl & link_reg.Match(ReadString).ToString
 
-            If eQslLink = "https://www.eQsl.cc" Then
+            If eQslLink = urleQsl Then
                 MessageBox.Show("No connect to eQSlcc or file image eQsl not found.", "ERROR FROM ClasseLinkConnect")
                 Return String.Empty
             End If

@@ -15,6 +15,8 @@ Module Glob
     Public usereQsl As String = String.Empty
     Public passwordeQsl As String = String.Empty
     Public userMultiple As String = String.Empty
+    ''' <summary>The eQSL.cc site, setting "Url eQSL" when it is set.</summary>
+    Public urleQsl As String = "https://www.eqsl.cc"
 
     'Period asked by frmInputPeriod, in the form eQSL.cc takes (mm/dd/yyyy)
     Public StartPeriod As String = String.Empty

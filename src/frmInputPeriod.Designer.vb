@@ -38,7 +38,7 @@ Partial Class frmInputPeriod
         Me.lblStartPeriod.Name = "lblStartPeriod"
         Me.lblStartPeriod.Size = New System.Drawing.Size(188, 19)
         Me.lblStartPeriod.TabIndex = 0
-        Me.lblStartPeriod.Text = "Start Period (mm/dd/yyyy):"
+        Me.lblStartPeriod.Text = "Start Period (dd/mm/yyyy):"
         '
         'lblEndPeriod
         '
@@ -48,7 +48,7 @@ Partial Class frmInputPeriod
         Me.lblEndPeriod.Name = "lblEndPeriod"
         Me.lblEndPeriod.Size = New System.Drawing.Size(177, 19)
         Me.lblEndPeriod.TabIndex = 1
-        Me.lblEndPeriod.Text = "End Period (mm/dd/yyyy):"
+        Me.lblEndPeriod.Text = "End Period (dd/mm/yyyy):"
         '
         'btnCancel
         '

@@ -25,7 +25,7 @@ Public Class frmInputPeriod
             ' it reads the same in either order.
             Glob.StartPeriod = "01/01/1900"
             arr = Split(mtbEndPeriod.Text, "/")
-            ' Swaps the first two fields, e.g. "03/25/2024" becomes "25/03/2024".
+            ' Swaps the first two fields, e.g. "25/03/2024" becomes "03/25/2024".
             Glob.EndPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
             Me.Tag = "Ok"
             Me.Close()

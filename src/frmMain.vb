@@ -73,6 +73,7 @@ Public Class frmMain
         Glob.usereQsl = Settings.GetSetting("User eQSL")
         Glob.passwordeQsl = Settings.GetSetting("Password eQSL")
         Glob.userMultiple = Settings.GetSetting("Multiple")
+        If Settings.GetSetting("Url eQSL") <> String.Empty Then Glob.urleQsl = Settings.GetSetting("Url eQSL")
 
         'Found directory if not exist set settings
         If Glob.pathDireQsl = String.Empty Then

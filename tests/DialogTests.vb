@@ -68,6 +68,7 @@ Public Class DialogTests
     <Fact>
     Public Sub PeriodIsTurnedMonthFirstForEqsl()
         Assert.Equal("Ok 03/01/2024-03/15/2024", AskPeriod("01/03/2024", "15/03/2024"))
+        Assert.Equal("Start Period (dd/mm/yyyy):", Global.eQSLShow.My.MyProject.Forms.frmInputPeriod.lblStartPeriod.Text)
     End Sub
 
     <Fact>
