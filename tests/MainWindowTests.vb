@@ -80,6 +80,14 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub MissingCardFolderIsReportedAndSettingsRemoved()
+        StartWith(Path.Combine(Home, "none") & "\")
+
+        Assert.Equal({"Error in path eQSL Directory, restart application."}, Messages)
+        Assert.False(File.Exists(Path.Combine(Service, "Settings.xml")))
+    End Sub
+
+    <Fact>
     Public Sub FiltersAddUpAndResetShowsAllCards()
         StartWith(MakeCards(Cards))
 
