@@ -73,7 +73,8 @@ Public Class frmMain
         Glob.usereQsl = Settings.GetSetting("User eQSL")
         Glob.passwordeQsl = Settings.GetSetting("Password eQSL")
         Glob.userMultiple = Settings.GetSetting("Multiple")
-        If Settings.GetSetting("Url eQSL") <> String.Empty Then Glob.urleQsl = Settings.GetSetting("Url eQSL")
+        Dim url As String = Settings.GetSetting("Url eQSL")
+        If url <> String.Empty Then Glob.urleQsl = url
 
         'Found directory if not exist set settings
         If Glob.pathDireQsl = String.Empty Then
