@@ -43,10 +43,8 @@ Public Class AwardTests
     <Fact>
     Public Sub CqUsaCaCountsEachWorkedCountyOnce()
         Dim folder As String = MakeCards("K1ABC_20240315_1420_20M_SSB.PNG")
-        Directory.CreateDirectory(Service)
-        File.WriteAllLines(Path.Combine(Service, "LogeQslcc.txt"), {"K1ABC_20240315_1420_20M_SSB.PNG;TX_Travis_K1_5_*",
-            "W5XYZ_20240316_0900_40M_CW.PNG;TX_Travis_W5_4_*", "K6AA_20240316_0900_40M_CW.PNG;CA_Marin_*_*_*",
-            "W5ZZ_20240316_0900_40M_CW.PNG;TX_*_*_*_*", "KH6QQ_20240315_1000_15M_SSB.PNG;*_*_*_*_*"})
+        WriteLog("K1ABC_20240315_1420_20M_SSB.PNG;TX_Travis_K1_5_*", "W5XYZ_20240316_0900_40M_CW.PNG;TX_Travis_W5_4_*",
+                 "K6AA_20240316_0900_40M_CW.PNG;CA_Marin_*_*_*", "W5ZZ_20240316_0900_40M_CW.PNG;TX_*_*_*_*", "KH6QQ_20240315_1000_15M_SSB.PNG;*_*_*_*_*")
         StartWith(folder)
 
         Main.mnuCqUsaCa.PerformClick()

@@ -57,8 +57,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub SelectedCardShowsImageCountryCallAndSavedAwardData()
         Dim folder As String = MakeCards(Cards)
-        Directory.CreateDirectory(Service)
-        File.WriteAllLines(Path.Combine(Service, "LogeQslcc.txt"), {CardUsa & ";TX_Travis_K1_5_NA-001", CardCanada & ";*_*_*_*_*"})
+        WriteLog(CardUsa & ";TX_Travis_K1_5_NA-001", CardCanada & ";*_*_*_*_*")
         StartWith(folder)
 
         SelectCard("K1ABC")
@@ -160,19 +159,13 @@ Public Class MainWindowTests
 
         Main.mnuFileToUpper.PerformClick()
 
-        Dim names As New List(Of String)
-        For Each card As String In Directory.GetFiles(folder.TrimEnd("\"c))
-            names.Add(Path.GetFileName(card))
-        Next
-        names.Sort()
-        Assert.Equal({"K1ABC_20240315_1420_20M_SSB.PNG", "W5XYZ_20240316_0900_40M_CW.PNG"}, names)
+        Assert.Equal({"K1ABC_20240315_1420_20M_SSB.PNG", "W5XYZ_20240316_0900_40M_CW.PNG"}, CardsIn(folder))
     End Sub
 
     <Fact>
     Public Sub BackupSaveCopiesLogAndBackupLoadReplacesIt()
         Dim folder As String = MakeCards(Cards)
-        Directory.CreateDirectory(Service)
-        File.WriteAllLines(Path.Combine(Service, "LogeQslcc.txt"), {CardUsa & ";TX_Travis_K1_5_NA-001"})
+        WriteLog(CardUsa & ";TX_Travis_K1_5_NA-001")
         StartWith(folder)
 
         Run(Sub() Main.mnuBackupSave.PerformClick())

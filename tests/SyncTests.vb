@@ -59,15 +59,6 @@ Public Class SyncTests
         Run(Sub() Main.mnuSync.PerformClick())
     End Sub
 
-    Private Function CardsInFolder() As List(Of String)
-        Dim names As New List(Of String)
-        For Each card As String In Directory.GetFiles(Folder.TrimEnd("\"c))
-            names.Add(Path.GetFileName(card))
-        Next
-        names.Sort()
-        Return names
-    End Function
-
     <Fact>
     Public Sub SyncDownloadsInboxAndMissingCards()
         Settings.SetSetting("Password eQSL", "secret")
@@ -76,7 +67,7 @@ Public Class SyncTests
         Sync()
 
         Dim cards() As String = {"IK2AAA_20240402_0915_20M_FT8.PNG", "K1ABC_20240315_1420_20M_SSB.PNG", "VE3'W1AW_20240315_1530_40M_CW.PNG", "W5XYZ_20240610_2010_40M_CW.PNG"}
-        Assert.Equal(cards, CardsInFolder())
+        Assert.Equal(cards, CardsIn(Folder))
         Dim log As New List(Of String)(File.ReadAllLines(Path.Combine(Service, "LogeQslcc.txt")))
         log.Sort()
         Assert.Equal(Array.ConvertAll(cards, Function(card) card & ";*_*_*_*_*"), log)
@@ -100,7 +91,7 @@ Public Class SyncTests
         Sync()
 
         Assert.Equal({"Error to download file Adif from eQsl.cc, check period date"}, Messages)
-        Assert.Equal({"K1ABC_20240315_1420_20M_SSB.PNG"}, CardsInFolder())
+        Assert.Equal({"K1ABC_20240315_1420_20M_SSB.PNG"}, CardsIn(Folder))
         Assert.False(File.Exists(Path.Combine(Service, "eQslAdif.txt")))
     End Sub
 
@@ -133,13 +124,13 @@ Public Class SyncTests
 
         Run(Sub() result = eQsl.GeteQslImage("IZ1ABC", "secret", "VE3'W1AW_20240315_1530_40M_CW.PNG", Folder))
         Assert.Equal("OK", result)
-        Assert.Contains("VE3'W1AW_20240315_1530_40M_CW.PNG", CardsInFolder())
+        Assert.Contains("VE3'W1AW_20240315_1530_40M_CW.PNG", CardsIn(Folder))
 
         ' A QSO the inbox lacks: the site's error is shown and nothing is saved.
         Run(Sub() result = eQsl.GeteQslImage("IZ1ABC", "secret", "VE3'W1AW_20240315_1530_20M_CW.PNG", Folder))
         Assert.Equal("", result)
         Assert.Equal(" No match on Username/Callsign/Band/Mode/Date", Messages(0).TrimEnd())
-        Assert.Equal(2, CardsInFolder().Count)
+        Assert.Equal(2, CardsIn(Folder).Count)
     End Sub
 
 End Class

@@ -62,6 +62,22 @@ Public MustInherit Class Ui
         Return folder & "\"
     End Function
 
+    ''' <summary>The file names in a card folder, sorted.</summary>
+    Protected Function CardsIn(ByVal folder As String) As List(Of String)
+        Dim names As New List(Of String)
+        For Each card As String In Directory.GetFiles(folder.TrimEnd("\"c))
+            names.Add(Path.GetFileName(card))
+        Next
+        names.Sort()
+        Return names
+    End Function
+
+    ''' <summary>Writes LogeQslcc.txt in the service folder, as a closing of the program left it.</summary>
+    Protected Sub WriteLog(ByVal ParamArray lines() As String)
+        Directory.CreateDirectory(Service)
+        File.WriteAllLines(Path.Combine(Service, "LogeQslcc.txt"), lines)
+    End Sub
+
     ''' <summary>Starts the main window on a card folder, as Options left it.</summary>
     Protected Sub StartWith(ByVal folder As String)
         Directory.CreateDirectory(Service)
