@@ -121,7 +121,9 @@ Public Class frmMain
             'list change not exist create this
         Else
             ' No saved log: one entry per grid row with all award fields "*". AllowUserToAddRows
-            ' is off, so RowCount counts only cards.
+            ' is off, so RowCount counts only cards. A run of Init before this one may have
+            ' filled the list already.
+            Glob.LogeQslcc.Clear()
             For iRow = 0 To gridQso.RowCount - 1
 
 
@@ -1074,13 +1076,13 @@ Public Class frmMain
             Exit Sub
         End If
 
-        ' No zero padding: month three gives "-3-". File.Copy without overwrite throws when
-        ' today's backup exists, and it copies the file on disk, which FormClosing writes, not the
+        ' No zero padding: month three gives "-3-". File.Copy replaces today's backup if one
+        ' exists, and it copies the file on disk, which FormClosing writes, not the
         ' in-memory log.
         strDate = Now.Year & "-" & Now.Month & "-" & Now.Day
 
 
-        File.Copy(Glob.PathService & "\LogeQslcc.txt", Glob.PathService & "\LogeQslcc_" & strDate & ".bak")
+        File.Copy(Glob.PathService & "\LogeQslcc.txt", Glob.PathService & "\LogeQslcc_" & strDate & ".bak", True)
 
         MessageBox.Show("Backup performed.", "INFO")
 

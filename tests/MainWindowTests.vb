@@ -55,6 +55,23 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub OptionsSavedTwiceWithoutLogKeepsOneEntryPerCard()
+        StartWith(MakeCards(Cards))
+
+        For Each password As String In {"first", "second"}
+            Main.mnuOptions.PerformClick()
+            Dim setup As frmSetup = Global.eQSLShow.My.MyProject.Forms.frmSetup
+            setup.txtPassword.Text = password
+            Run(Sub() setup.btnSave.PerformClick())
+        Next
+
+        Assert.Equal(5, Glob.LogeQslcc.Count)
+        Assert.Equal("*_*_*_*_*", Glob.LogeQslcc(CardUsa))
+        Assert.Equal(5, Main.gridQso.RowCount)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub SelectedCardShowsImageCountryCallAndSavedAwardData()
         Dim folder As String = MakeCards(Cards)
         WriteLog(CardUsa & ";TX_Travis_K1_5_NA-001", CardCanada & ";*_*_*_*_*")
@@ -180,6 +197,21 @@ Public Class MainWindowTests
         Assert.Equal("CA_Marin_K1_3_*", Glob.LogeQslcc(CardUsa))
         SelectCard("K1ABC")
         Assert.Equal("Marin", Main.cmbCounties.SelectedItem)
+    End Sub
+
+    <Fact>
+    Public Sub BackupSavedTwiceTheSameDayKeepsTheNewerLog()
+        WriteLog(CardUsa & ";TX_Travis_K1_5_NA-001")
+        StartWith(MakeCards(Cards))
+
+        Run(Sub() Main.mnuBackupSave.PerformClick())
+        WriteLog(CardUsa & ";CA_Marin_K1_3_*")
+        Run(Sub() Main.mnuBackupSave.PerformClick())
+
+        Assert.Equal({"Backup performed.", "Backup performed."}, Messages)
+        Dim backups() As String = Directory.GetFiles(Service, "*.bak")
+        Assert.Single(backups)
+        Assert.Equal({CardUsa & ";CA_Marin_K1_3_*"}, File.ReadAllLines(backups(0)))
     End Sub
 
 End Class
