@@ -72,18 +72,23 @@ Public Class ClassADIF
             strFile = New StreamReader(FileAdif)
             sLine = strFile.ReadLine()
 
-            ' Read Header file Adif.
+            ' Read Header file Adif, the first line included. A file without "<EOH>" has no
+            ' header: its records are read from the first line.
             While sLine IsNot Nothing
-                sLine = strFile.ReadLine()
                 sHeadFile &= sLine
                 If (sLine.EndsWith("<EOH>")) Then
                     Exit While
                 End If
+                sLine = strFile.ReadLine()
             End While
+            If sLine Is Nothing Then
+                strFile.BaseStream.Seek(0, SeekOrigin.Begin)
+                strFile.DiscardBufferedData()
+            End If
 
 
-            ' Read data
-            LogeQslcc.Clear()
+            ' Read data. Cards already in the log keep their award data; the missing ones are
+            ' added.
 
             sLine = strFile.ReadLine()
             While sLine IsNot Nothing

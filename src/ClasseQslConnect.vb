@@ -14,10 +14,8 @@ Public Class ClasseQslConnect
         Dim webc As New WebClient
         Dim reg_text As New Regex("downloadedfiles/.*?.adi")
 
-        If Not sPeriod = "" And Not ePeriod = "" Then
-            sPeriod = "&LimitDateLo=" & sPeriod
-            ePeriod = "&LimitDateHi=" & ePeriod
-        End If
+        If Not sPeriod = "" Then sPeriod = "&LimitDateLo=" & sPeriod
+        If Not ePeriod = "" Then ePeriod = "&LimitDateHi=" & ePeriod
 
         Try
             '<url_download_site>
@@ -51,6 +49,7 @@ Public Class ClasseQslConnect
             strerror = strerror & ex.Message
             MessageBox.Show(strerror, "ERROR from ClasseQslConnect")
             Application.Exit()
+            Return strerror
         End Try
 
         If strFile IsNot Nothing Then

@@ -84,6 +84,7 @@ Public Class frmCqDx
               ' Any band outside these eleven stops the whole count here, before the totals grid
               ' is refreshed.
               MessageBox.Show("Band Not Found", "ERROR from CalculationDxcc")
+              Me.Cursor = Cursors.Default
               Exit Sub
             End If
 

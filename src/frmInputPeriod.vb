@@ -3,7 +3,8 @@ Public Class frmInputPeriod
         ' Any close other than Ok leaves "Cancel" in Tag, so closing the window counts as a
         ' cancel.
         Me.Tag = "Cancel"
-        mtbEndPeriod.Text = Now.Date
+        ' Today in the dd/mm/yyyy form of the mask, whatever the system's date format.
+        mtbEndPeriod.Text = Now.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Tag = "Cancel"
@@ -35,7 +36,7 @@ Public Class frmInputPeriod
             arr = Split(mtbStartPeriod.Text, "/")
             Glob.StartPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
             ' A blank end means until today.
-            mtbEndPeriod.Text = Now.Date
+            mtbEndPeriod.Text = Now.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
             arr = Split(mtbEndPeriod.Text, "/")
 
             Glob.EndPeriod = arr(1) & "/" & arr(0) & "/" & arr(2)
@@ -43,7 +44,16 @@ Public Class frmInputPeriod
             Me.Close()
             Exit Sub
         End If
-        If CDate(mtbStartPeriod.Text) > CDate(mtbEndPeriod.Text) Then
+        ' Both dates are read day-first whatever the system's culture; an impossible one such as
+        ' month 13 is reported and the dialog stays open.
+        Dim startDate As Date
+        Dim endDate As Date
+        If Not Date.TryParseExact(mtbStartPeriod.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, startDate) Or _
+           Not Date.TryParseExact(mtbEndPeriod.Text, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, endDate) Then
+            MessageBox.Show("Attention date not valid", "ERROR")
+            Exit Sub
+        End If
+        If startDate > endDate Then
             MessageBox.Show("Attention start can not be greater than the end", "ERROR")
             Glob.StartPeriod = String.Empty
             Glob.EndPeriod = String.Empty
@@ -59,7 +69,7 @@ Public Class frmInputPeriod
         Me.Close()
     End Sub
 
-    Private Sub frmInputPeriod_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub frmInputPeriod_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.CenterToParent()
     End Sub
 End Class

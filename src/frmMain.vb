@@ -99,7 +99,9 @@ Public Class frmMain
 
         'Carico la listChange se esiste altrienti anche questa
         'la creo con tutti i possibili eQsl
-        If File.Exists(Glob.PathService & "\LogeQslcc.txt") Then
+        ' The file is read by the first run only: later runs keep the log in memory, where Save,
+        ' Sync and Backup Load changed it since, and add the cards it lacks.
+        If File.Exists(Glob.PathService & "\LogeQslcc.txt") And Glob.LogeQslcc.Count = 0 Then
             'carica la listChange
             objReader = System.IO.File.OpenText(Glob.PathService & "\LogeQslcc.txt")
 
@@ -120,10 +122,8 @@ Public Class frmMain
 
             'list change not exist create this
         Else
-            ' No saved log: one entry per grid row with all award fields "*". AllowUserToAddRows
-            ' is off, so RowCount counts only cards. A run of Init before this one may have
-            ' filled the list already.
-            Glob.LogeQslcc.Clear()
+            ' One entry with all award fields "*" per grid row the log lacks. AllowUserToAddRows
+            ' is off, so RowCount counts only cards.
             For iRow = 0 To gridQso.RowCount - 1
 
 
@@ -142,7 +142,7 @@ Public Class frmMain
 
                 ' Five fields State_County_Prefix_CQ_IOTA; "*" is the empty marker that
                 ' gridQso_SelectionChanged reads back.
-                Glob.LogeQslcc.Add(sKey, "*_*_*_*_*")
+                If Not Glob.LogeQslcc.ContainsKey(sKey) Then Glob.LogeQslcc.Add(sKey, "*_*_*_*_*")
 
                 dateText = String.Empty
                 sKey = String.Empty
@@ -386,9 +386,8 @@ Public Class frmMain
         Else
             lstFilter = New ArrayList
             For i = 0 To lstSelecteQsl.Count - 1
-                ' Substring(0) is the whole name, so Contains matches the chosen call anywhere in
-                ' the file name.
-                If lstSelecteQsl(i).ToString.Substring(0).Contains(cmbCall.SelectedItem) = True Then
+                ' The call is the file name's text before its first "_".
+                If lstSelecteQsl(i).ToString.StartsWith(cmbCall.SelectedItem & "_") = True Then
                     lstFilter.Add(lstSelecteQsl(i))
                 End If
             Next
@@ -540,6 +539,7 @@ Public Class frmMain
         Dim i As Integer = 0
         Dim lstFilter As ArrayList
         Dim regExp As System.Text.RegularExpressions.Regex = Nothing
+        Dim lstBefore As ArrayList = CType(lstSelecteQsl.Clone(), ArrayList)
 
         If cmbCountry.SelectedIndex = 0 Then
             Exit Sub
@@ -573,9 +573,11 @@ Public Class frmMain
 
             End If
 
-            ' Nothing matched: report and put the combo back to index 0; that raises this handler
-            ' again, which exits at once, so the grid is not refilled here.
+            ' Nothing matched: report, keep the list the grid still shows, and put the combo back to
+            ' index 0; that raises this handler again, which exits at once, so the grid is not
+            ' refilled here.
             If lstSelecteQsl.Count = 0 Then
+                lstSelecteQsl = lstBefore
                 MessageBox.Show("QSL for  Country " & cmbCountry.SelectedItem & " not found")
                 cmbCountry.SelectedIndex = 0
                 Exit Sub
@@ -982,8 +984,7 @@ Public Class frmMain
         sw.Flush()
         sw.Close()
 
-        ' Init re-reads the folder so downloaded cards appear; it also reloads the log from
-        ' LogeQslcc.txt when that file exists.
+        ' Init re-reads the folder so downloaded cards appear; it keeps the log in memory.
         Init()
 
         Me.ProgressBar.Value = 0
@@ -1081,6 +1082,11 @@ Public Class frmMain
         ' in-memory log.
         strDate = Now.Year & "-" & Now.Month & "-" & Now.Day
 
+        ' The file is written when the window closes and by Sync.
+        If Not File.Exists(Glob.PathService & "\LogeQslcc.txt") Then
+            MessageBox.Show("File LogeQslcc.txt not found, nothing to back up.", "ERROR - mnuBackupSave")
+            Exit Sub
+        End If
 
         File.Copy(Glob.PathService & "\LogeQslcc.txt", Glob.PathService & "\LogeQslcc_" & strDate & ".bak", True)
 

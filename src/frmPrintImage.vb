@@ -32,6 +32,7 @@ Public Class frmPrintImage
         wid = frmMain.Monitor.Image.Width
         hgt = frmMain.Monitor.Image.Height
         e.Graphics.DrawImage(frmMain.Monitor.Image, rect, 0, 0, wid, hgt, GraphicsUnit.Pixel, imageAttr)
+        imageAttr.Dispose()
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click

@@ -47,8 +47,8 @@ Public Class DialogTests
         Assert.InRange(CInt(page.GetPixel(5, 5).R), 149, 152)
     End Sub
 
-    ''' <summary>Fills the period dialog as a user in a day-first locale would and presses Ok.</summary>
-    Private Function AskPeriod(ByVal start As String, ByVal finish As String) As String
+    ''' <summary>Fills the period dialog day first under a locale, Italian unless given, and presses Ok.</summary>
+    Private Function AskPeriod(ByVal start As String, ByVal finish As String, Optional ByVal locale As String = "it-IT") As String
         Dialog = Sub(window)
                      Dim period As frmInputPeriod = window
                      period.mtbStartPeriod.Text = start
@@ -56,7 +56,7 @@ Public Class DialogTests
                      period.btnOk.PerformClick()
                  End Sub
         Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("it-IT")
+        Thread.CurrentThread.CurrentCulture = New CultureInfo(locale)
         Try
             Run(Sub() Global.eQSLShow.My.MyProject.Forms.frmInputPeriod.ShowDialog())
         Finally
@@ -79,6 +79,36 @@ Public Class DialogTests
         Assert.Equal("Ok 03/01/2024-" & today, AskPeriod("01/03/2024", ""))
         Assert.Equal("Cancel -", AskPeriod("15/03/2024", "01/03/2024"))
         Assert.Equal({"Attention start can not be greater than the end"}, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub PeriodIsReadDayFirstUnderAMonthFirstCulture()
+        Dim today As String = Now.ToString("MM\/dd\/yyyy")
+        ' The end field starts at today, day first.
+        Assert.Equal("Ok 03/02/2024-" & today, AskPeriod("02/03/2024", Nothing, "en-US"))
+        Assert.Equal("Ok 03/02/2024-04/01/2024", AskPeriod("02/03/2024", "01/04/2024", "en-US"))
+        Assert.Equal("Ok 03/02/2024-" & today, AskPeriod("02/03/2024", "", "en-US"))
+    End Sub
+
+    <Fact>
+    Public Sub PeriodWithAnImpossibleDateIsReportedAndTheDialogStaysOpen()
+        Dim open As Boolean = False
+        Dialog = Sub(window)
+                     Dim period As frmInputPeriod = window
+                     period.mtbStartPeriod.Text = "01/13/2024"
+                     period.mtbEndPeriod.Text = "15/03/2024"
+                     Try
+                         period.btnOk.PerformClick()
+                         open = period.Visible
+                     Finally
+                         period.btnCancel.PerformClick()
+                     End Try
+                 End Sub
+        Run(Sub() Global.eQSLShow.My.MyProject.Forms.frmInputPeriod.ShowDialog())
+
+        Assert.True(open)
+        Assert.Equal({"Attention date not valid"}, Messages)
+        Assert.Equal("Cancel", Global.eQSLShow.My.MyProject.Forms.frmInputPeriod.Tag)
     End Sub
 
 End Class

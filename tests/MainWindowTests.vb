@@ -137,10 +137,13 @@ Public Class MainWindowTests
         Assert.Equal({"QSL for  Country Japan not found"}, Messages)
         Assert.Equal(0, Main.cmbCountry.SelectedIndex)
         Assert.Equal(5, Main.gridQso.RowCount)
+        Main.cmbMode.SelectedItem = "CW"
+        Assert.Equal({"VE3'W1AW", "W5XYZ"}, Calls())
     End Sub
 
     <Fact>
     Public Sub AwardSavedIsKeptInLogOnClosing()
+        WriteLog(CardUsa & ";*_*_*_*_*")
         StartWith(MakeCards(Cards))
 
         SelectCard("K1ABC")
@@ -150,6 +153,10 @@ Public Class MainWindowTests
         Main.txtCq.Text = "5"
         Main.txtIota.Text = ""
         Main.btnSave.PerformClick()
+        ' Options saved after it reloads the window and keeps the award; the cards the log lacked
+        ' are added.
+        Main.mnuOptions.PerformClick()
+        Run(Sub() Global.eQSLShow.My.MyProject.Forms.frmSetup.btnSave.PerformClick())
         Main.Close()
 
         Dim log() As String = File.ReadAllLines(Path.Combine(Service, "LogeQslcc.txt"))
@@ -201,14 +208,16 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub BackupSavedTwiceTheSameDayKeepsTheNewerLog()
-        WriteLog(CardUsa & ";TX_Travis_K1_5_NA-001")
         StartWith(MakeCards(Cards))
 
+        ' No log file yet: it is written on closing.
+        Run(Sub() Main.mnuBackupSave.PerformClick())
+        WriteLog(CardUsa & ";TX_Travis_K1_5_NA-001")
         Run(Sub() Main.mnuBackupSave.PerformClick())
         WriteLog(CardUsa & ";CA_Marin_K1_3_*")
         Run(Sub() Main.mnuBackupSave.PerformClick())
 
-        Assert.Equal({"Backup performed.", "Backup performed."}, Messages)
+        Assert.Equal({"File LogeQslcc.txt not found, nothing to back up.", "Backup performed.", "Backup performed."}, Messages)
         Dim backups() As String = Directory.GetFiles(Service, "*.bak")
         Assert.Single(backups)
         Assert.Equal({CardUsa & ";CA_Marin_K1_3_*"}, File.ReadAllLines(backups(0)))

@@ -63,6 +63,9 @@ Public Class SyncTests
     Public Sub SyncDownloadsInboxAndMissingCards()
         Settings.SetSetting("Password eQSL", "secret")
         StartWith(Folder)
+        ' An award saved before the sync is kept.
+        Main.txtCq.Text = "5"
+        Main.btnSave.PerformClick()
 
         Sync()
 
@@ -70,7 +73,7 @@ Public Class SyncTests
         Assert.Equal(cards, CardsIn(Folder))
         Dim log As New List(Of String)(File.ReadAllLines(Path.Combine(Service, "LogeQslcc.txt")))
         log.Sort()
-        Assert.Equal(Array.ConvertAll(cards, Function(card) card & ";*_*_*_*_*"), log)
+        Assert.Equal(Array.ConvertAll(cards, Function(card) card & If(card.StartsWith("K1ABC"), ";*_*_*_5_*", ";*_*_*_*_*")), log)
         Assert.Equal({"Record read and saved: 4" & vbNewLine & "Press OK to continue sincronyze"}, Messages)
         Assert.Equal("", File.ReadAllText(Path.Combine(Service, "LogError.txt")))
         ' The card already in the folder is kept; the others are the site's.
@@ -106,6 +109,7 @@ Public Class SyncTests
         adif.ParseFile(Path.Combine(Service, "eQslAdif.txt"))
         Assert.Equal({"K1ABC_20240315_1420_20M_SSB.PNG", "VE3'W1AW_20240315_1530_40M_CW.PNG", "IK2AAA_20240402_0915_20M_FT8.PNG"}, Glob.LogeQslcc.Keys)
 
+        Glob.LogeQslcc.Clear()
         Glob.userMultiple = "Home"
         Try
             Assert.Equal("OK", eQsl.GetFileAdif("IZ1ABC", "secret", "", ""))
@@ -114,6 +118,16 @@ Public Class SyncTests
         End Try
         adif.ParseFile(Path.Combine(Service, "eQslAdif.txt"))
         Assert.Equal({"IK2AAA_20240402_0915_20M_FT8.PNG"}, Glob.LogeQslcc.Keys)
+
+        ' The header's end on the first line, or no header at all: the record is read all the same.
+        Dim record As String = "<CALL:5>W5XYZ<QSO_DATE:8>20240610<TIME_ON:4>2010<BAND:3>40M<MODE:2>CW<EOR>"
+        For Each lines() As String In {New String() {"<EOH>", record}, New String() {record}}
+            Glob.LogeQslcc.Clear()
+            File.WriteAllLines(Path.Combine(Service, "eQslAdif.txt"), lines)
+            Run(Sub() adif.ParseFile(Path.Combine(Service, "eQslAdif.txt")))
+            Assert.Equal({"W5XYZ_20240610_2010_40M_CW.PNG"}, Glob.LogeQslcc.Keys)
+        Next
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>
