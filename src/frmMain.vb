@@ -105,9 +105,6 @@ Public Class frmMain
             'carica la listChange
             objReader = System.IO.File.OpenText(Glob.PathService & "\LogeQslcc.txt")
 
-            'pulisce la listChange da eventuali residui in memoria
-            Glob.LogeQslcc.Clear()
-
             ' Each line is "file name;award data"; a line without ";" fails at data(1), and a
             ' repeated file name makes Add throw.
             While objReader.EndOfStream = False
