@@ -60,7 +60,7 @@ Public Class ClassADIF
         Dim start As Integer = 0
         Dim date_log As String = String.Empty
         Dim Csign As String = String.Empty
-        Dim date_time As String = String.Empty
+        Dim time_log As String = String.Empty
         Dim Band As String = String.Empty
         Dim dateTimeBand As String = String.Empty
         Dim Mode_log As String = String.Empty
@@ -99,18 +99,18 @@ Public Class ClassADIF
 
                         sQso = sQso.ToUpper
 
-                        date_log = Me.ExtractField(sQso, aAdifFields.Item(8)) & "_"
-                        date_log = Replace(date_log, "/", "'")
+                        Csign = Me.ExtractField(sQso, aAdifFields.Item(8)) & "_"
+                        Csign = Replace(Csign, "/", "'")
                         ' Extract Date
-                        Csign = Me.ExtractField(sQso, aAdifFields.Item(0)).ToUpper & "_"
+                        date_log = Me.ExtractField(sQso, aAdifFields.Item(0)).ToUpper & "_"
                         ' Extract time
-                        date_time = Me.ExtractField(sQso, aAdifFields.Item(1)).ToUpper & "_"
+                        time_log = Me.ExtractField(sQso, aAdifFields.Item(1)).ToUpper & "_"
                         ' Extract Band
                         Band = Me.ExtractField(sQso, aAdifFields.Item(3)).ToUpper & "_"
                         ' Extract Mode
                         Mode_log = Me.ExtractField(sQso, aAdifFields.Item(5)) & ".PNG"
 
-                        keyDict = date_log & Csign & date_time & Band & Mode_log
+                        keyDict = Csign & date_log & time_log & Band & Mode_log
                         If Not LogeQslcc.ContainsKey(keyDict) Then
                             LogeQslcc.Add(keyDict, "*_*_*_*_*")
 
