@@ -88,7 +88,7 @@ Partial Class frmInputPeriod
         Me.mtbEndPeriod.TabIndex = 9
         Me.mtbEndPeriod.ValidatingType = GetType(Date)
         '
-        'frmInpuPeriod
+        'frmInputPeriod
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -99,7 +99,7 @@ Partial Class frmInputPeriod
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.lblEndPeriod)
         Me.Controls.Add(Me.lblStartPeriod)
-        Me.Name = "frmInpuPeriod"
+        Me.Name = "frmInputPeriod"
         Me.Tag = "Cancel"
         Me.Text = "INPUT PERIOD"
         Me.ResumeLayout(False)

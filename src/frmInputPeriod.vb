@@ -1,5 +1,5 @@
 Public Class frmInputPeriod
-    Private Sub frmInpuPeriod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmInputPeriod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any close other than Ok leaves "Cancel" in Tag, so closing the window counts as a
         ' cancel.
         Me.Tag = "Cancel"

@@ -5,7 +5,7 @@ Public Class frmPrintImage
     Dim hgt As Integer = 0
     Private imageAttr As New ImageAttributes()
     Private cm As ColorMatrix
-    Private Sub frmProcessImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPrintImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtContrast.Text = "1.00"
     End Sub
 
