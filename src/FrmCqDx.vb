@@ -14,16 +14,16 @@ Public Class frmCqDx
   End Sub
   Private Sub CqDxCount(ByVal mode As String)
 
-    Dim countryCqDxArray As System.Collections.Generic.KeyValuePair(Of String, String)
-    countryCqDxArray = New KeyValuePair(Of String, String)
+    Dim countryCqDxPair As System.Collections.Generic.KeyValuePair(Of String, String)
+    countryCqDxPair = New KeyValuePair(Of String, String)
     Dim countryCqDx As System.Collections.Generic.Dictionary(Of String, String).Enumerator
     Dim exprCqDx As Regex = Nothing
     Dim upperBoundEQslDbLines As Integer = 0
     Dim dbLineIndex As Integer = 0
     Dim bandIndex As Integer = 0
-    Dim varAllField As String
-    Dim comptageFone As Boolean = False
-    Dim cpt As Integer = 0
+    Dim band As String
+    Dim modeCounted As Boolean = False
+    Dim totalCountryCqDx As Integer = 0
     Dim workedCountry As ArrayList = New ArrayList
 
 
@@ -37,48 +37,48 @@ Public Class frmCqDx
       countryCqDx = Glob.lstCountry.GetEnumerator
 
       While countryCqDx.MoveNext
-        countryCqDxArray = countryCqDx.Current
+        countryCqDxPair = countryCqDx.Current
         ' The current country is always the last row added, which is why the band mark goes into
         ' row Rows.Count - 1.
-        grdCqDx.Rows.Add(countryCqDxArray.Key.ToString) ' Add country to grid
+        grdCqDx.Rows.Add(countryCqDxPair.Key.ToString) ' Add country to grid
 
         ' Only count country not deleted
-        If countryCqDxArray.Key.ToString.Contains("[deleted]") = False Then
-          cpt = cpt + 1
+        If countryCqDxPair.Key.ToString.Contains("[deleted]") = False Then
+          totalCountryCqDx = totalCountryCqDx + 1
         End If
         ' Each country's value is used as a regular expression against field 0 of every archive
         ' line, so one line can mark more than one country.
-        exprCqDx = New Regex(countryCqDxArray.Value.Trim)
+        exprCqDx = New Regex(countryCqDxPair.Value.Trim)
 
 
         ' Boucle on all lines of the archive
         For dbLineIndex = 0 To Glob.eQslArchiveListFields.GetUpperBound(0) - 1
           If exprCqDx.IsMatch(Glob.eQslArchiveListFields(dbLineIndex, 0)) Then
             ' get the grid column of the band
-            varAllField = Glob.eQslArchiveListFields(dbLineIndex, 3).ToUpper
+            band = Glob.eQslArchiveListFields(dbLineIndex, 3).ToUpper
             ' Band index is the grid column: 1 for 160M through 11 for 2M, in the same order as
             ' col160..col2; column 0 holds the country.
-            If varAllField = "160M" Then
+            If band = "160M" Then
               bandIndex = 1
-            ElseIf varAllField = "80M" Then
+            ElseIf band = "80M" Then
               bandIndex = 2
-            ElseIf varAllField = "40M" Then
+            ElseIf band = "40M" Then
               bandIndex = 3
-            ElseIf varAllField = "30M" Then
+            ElseIf band = "30M" Then
               bandIndex = 4
-            ElseIf varAllField = "20M" Then
+            ElseIf band = "20M" Then
               bandIndex = 5
-            ElseIf varAllField = "17M" Then
+            ElseIf band = "17M" Then
               bandIndex = 6
-            ElseIf varAllField = "15M" Then
+            ElseIf band = "15M" Then
               bandIndex = 7
-            ElseIf varAllField = "12M" Then
+            ElseIf band = "12M" Then
               bandIndex = 8
-            ElseIf varAllField = "10M" Then
+            ElseIf band = "10M" Then
               bandIndex = 9
-            ElseIf varAllField = "6M" Then
+            ElseIf band = "6M" Then
               bandIndex = 10
-            ElseIf varAllField = "2M" Then
+            ElseIf band = "2M" Then
               bandIndex = 11
             Else
               ' Any band outside these eleven stops the whole count here, before the totals grid
@@ -88,36 +88,36 @@ Public Class frmCqDx
               Exit Sub
             End If
 
-            comptageFone = False
+            modeCounted = False
 
             ' For CW
             If mode = "CW" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "CW" Then
-              comptageFone = True
+              modeCounted = True
             End If
 
             ' For PHONE
             If mode = "PHONE" And (Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "SSB" Or Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "LSB" Or Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper = "USB") Then
-              comptageFone = True
+              modeCounted = True
             End If
 
             ' For DIGITAL
             If mode = "DIGITAL" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "CW" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "SSB" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "LSB" And Glob.eQslArchiveListFields(dbLineIndex, 4).ToUpper <> "USB" Then
-              comptageFone = True
+              modeCounted = True
             End If
 
             ' for MIXED
-            If comptageFone = False And mode = "MIXED" Then
-              comptageFone = True
+            If modeCounted = False And mode = "MIXED" Then
+              modeCounted = True
             End If
 
-            If comptageFone = True Then
+            If modeCounted = True Then
               ' put C (worked) for argument in column index
               grdCqDx.Item(bandIndex, grdCqDx.Rows.Count - 1).Value = "C"
 
               ' Deleted countries still get their band marks but never count as worked, and the
               ' Contains check counts each country once however many lines match.
-              If countryCqDxArray.Key.ToString.Contains("[deleted]") = False And workedCountry.Contains(countryCqDxArray.Key.ToString) = False Then
-                workedCountry.Add(countryCqDxArray.Key.ToString)
+              If countryCqDxPair.Key.ToString.Contains("[deleted]") = False And workedCountry.Contains(countryCqDxPair.Key.ToString) = False Then
+                workedCountry.Add(countryCqDxPair.Key.ToString)
               End If
             End If
 
@@ -129,7 +129,7 @@ Public Class frmCqDx
       countryCqDx.Dispose()
     End Try
 
-    gridTotalCount(cpt, workedCountry.Count)
+    gridTotalCount(totalCountryCqDx, workedCountry.Count)
     Me.Cursor = Cursors.Default
 
   End Sub
