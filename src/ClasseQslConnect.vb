@@ -98,7 +98,7 @@ Public Class ClasseQslConnect
             strFile = New StreamReader(responseHttp.GetResponseStream(), Text.Encoding.UTF8)
 
 
-            ReadString = strFile.ReadToEnd().ToString()
+            ReadString = strFile.ReadToEnd()
             resError = text_reg_Error.Match(ReadString).ToString
 
             If resError <> String.Empty Then

@@ -15,7 +15,6 @@ Public Class frmCqDx
   Private Sub CqDxCount(ByVal mode As String)
 
     Dim countryCqDxPair As System.Collections.Generic.KeyValuePair(Of String, String)
-    countryCqDxPair = New KeyValuePair(Of String, String)
     Dim countryCqDx As System.Collections.Generic.Dictionary(Of String, String).Enumerator
     Dim exprCqDx As Regex = Nothing
     Dim upperBoundEQslDbLines As Integer = 0
@@ -40,10 +39,10 @@ Public Class frmCqDx
         countryCqDxPair = countryCqDx.Current
         ' The current country is always the last row added, which is why the band mark goes into
         ' row Rows.Count - 1.
-        grdCqDx.Rows.Add(countryCqDxPair.Key.ToString) ' Add country to grid
+        grdCqDx.Rows.Add(countryCqDxPair.Key) ' Add country to grid
 
         ' Only count country not deleted
-        If countryCqDxPair.Key.ToString.Contains("[deleted]") = False Then
+        If countryCqDxPair.Key.Contains("[deleted]") = False Then
           totalCountryCqDx = totalCountryCqDx + 1
         End If
         ' Each country's value is used as a regular expression against field 0 of every archive
@@ -116,8 +115,8 @@ Public Class frmCqDx
 
               ' Deleted countries still get their band marks but never count as worked, and the
               ' Contains check counts each country once however many lines match.
-              If countryCqDxPair.Key.ToString.Contains("[deleted]") = False And workedCountry.Contains(countryCqDxPair.Key.ToString) = False Then
-                workedCountry.Add(countryCqDxPair.Key.ToString)
+              If countryCqDxPair.Key.Contains("[deleted]") = False And workedCountry.Contains(countryCqDxPair.Key) = False Then
+                workedCountry.Add(countryCqDxPair.Key)
               End If
             End If
 

@@ -427,7 +427,7 @@ Public Class frmMain
         Else
             lstFilter = New ArrayList
             For i = 0 To lstSelecteQsl.Count - 1
-                If lstSelecteQsl(i).ToString.Substring(0).Contains(DateNotSeparated(cmbDate.SelectedItem)) = True Then
+                If lstSelecteQsl(i).ToString.Contains(DateNotSeparated(cmbDate.SelectedItem)) = True Then
                     lstFilter.Add(lstSelecteQsl(i))
                 End If
             Next
@@ -790,7 +790,7 @@ Public Class frmMain
 
         ' Empty input gives "0", which then sits in the date place of a key. Otherwise characters
         ' 0-3, 5-6 and 8-9 are taken, so any separator works.
-        If str = String.Empty Then Return CStr(0)
+        If str = String.Empty Then Return "0"
 
         anno = str.Substring(0, 4)
         mese = str.Substring(5, 2)
@@ -1307,8 +1307,8 @@ Public Class frmMain
             If index < 0 Then cmbBand.Items.Add(data(3))
 
             ' The mode is the text before the first ".".
-            index = cmbMode.FindStringExact(data(4).ToString.Substring(0, data(4).ToString.IndexOf(".")))
-            If index < 0 Then cmbMode.Items.Add(data(4).ToString.Substring(0, data(4).ToString.IndexOf(".")))
+            index = cmbMode.FindStringExact(data(4).Substring(0, data(4).IndexOf(".")))
+            If index < 0 Then cmbMode.Items.Add(data(4).Substring(0, data(4).IndexOf(".")))
 
         Next
 
@@ -1450,7 +1450,7 @@ Public Class frmMain
                 Next
 
                 'Scrivo riga intera dalla griglia
-                sw2.WriteLine(CType(tstr.Substring(0, tstr.Length - 1), String))
+                sw2.WriteLine(tstr.Substring(0, tstr.Length - 1))
                 tstr = ""
 
             Next
