@@ -64,7 +64,6 @@ Public Class frmMain
         Dim data() As String = Nothing
         Dim sKey As String = String.Empty
         Dim str As String = String.Empty
-        Dim dateText As String = String.Empty
 
         Dim objReader As StreamReader
 
@@ -130,8 +129,7 @@ Public Class frmMain
                 sKey = sKey & gridQso(0, iRow).Value & "_"
 
                 ' Grid date yyyy/mm/dd back to the yyyymmdd form of the file name.
-                dateText = DateNotSeparated(gridQso(1, iRow).Value)
-                sKey = sKey & dateText & "_"
+                sKey = sKey & DateNotSeparated(gridQso(1, iRow).Value) & "_"
 
                 sKey = sKey & gridQso(2, iRow).Value & "_"
                 sKey = sKey & gridQso(3, iRow).Value & "_"
@@ -141,7 +139,6 @@ Public Class frmMain
                 ' gridQso_SelectionChanged reads back.
                 If Not Glob.LogeQslcc.ContainsKey(sKey) Then Glob.LogeQslcc.Add(sKey, "*_*_*_*_*")
 
-                dateText = String.Empty
                 sKey = String.Empty
             Next
         End If
@@ -286,14 +283,12 @@ Public Class frmMain
     Private Sub gridQso_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridQso.SelectionChanged
 
         Dim str As String = String.Empty
-        Dim key As String = String.Empty
         Dim data() As String = Nothing
         Dim call2Show As String = String.Empty
 
         Try
             str = str + gridQso.CurrentRow.Cells(0).Value & "_"
-            key = DateNotSeparated(gridQso.CurrentRow.Cells(1).Value)
-            str = str + key & "_"
+            str = str + DateNotSeparated(gridQso.CurrentRow.Cells(1).Value) & "_"
             str = str + gridQso.CurrentRow.Cells(2).Value & "_"
             str = str + gridQso.CurrentRow.Cells(3).Value & "_"
             str = str + gridQso.CurrentRow.Cells(4).Value & ".PNG"
@@ -637,15 +632,13 @@ Public Class frmMain
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         Dim sKey As String = String.Empty
-        Dim data As String = String.Empty
         Dim sText As String = String.Empty
 
         ' Same key as in gridQso_SelectionChanged; only cards already in the log are updated,
         ' others are ignored.
         sKey = sKey & gridQso.CurrentRow.Cells(0).Value & "_"
 
-        data = DateNotSeparated(gridQso.CurrentRow.Cells(1).Value)
-        sKey = sKey & data & "_"
+        sKey = sKey & DateNotSeparated(gridQso.CurrentRow.Cells(1).Value) & "_"
 
         sKey = sKey & gridQso.CurrentRow.Cells(2).Value & "_"
         sKey = sKey & gridQso.CurrentRow.Cells(3).Value & "_"
@@ -924,11 +917,7 @@ Public Class frmMain
         msg = "Record read and saved: " & Glob.LogeQslcc.Count & vbNewLine
         msg = msg & "Press OK to continue sincronyze"
 
-        ' MessageBox.Show returns a DialogResult; stored in a String it becomes its number, and
-        ' "2" is Cancel.
-        s = MessageBox.Show(msg, "CHOOSE", MessageBoxButtons.OKCancel)
-
-        If s = "2" Then
+        If MessageBox.Show(msg, "CHOOSE", MessageBoxButtons.OKCancel) = DialogResult.Cancel Then
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
