@@ -1131,15 +1131,15 @@ Public Class frmMain
 
         'Istanzio ArrayList tabella dei files eQSL
         Dim eQslArchiveList As New ArrayList
-        Dim str3 As String
+        Dim fileName As String
         Dim tstr As String = String.Empty
 
         'If Creo o sovrascrivo file txt contenente loga parsing Adif
         'Carica LogAdif nel caso di invio diretto o ParseFile da ADIF
         If File.Exists(Glob.PathService & "\eQslArchiveList.txt") Then File.Delete(Glob.PathService & "\eQslArchiveList.txt")
-        Dim file2 As System.IO.StreamWriter
+        Dim swArchiveList As System.IO.StreamWriter
         ' eQslArchiveList.txt is rewritten on every load with the upper-case names.
-        file2 = System.IO.File.CreateText(Glob.PathService & "\eQslArchiveList.txt")
+        swArchiveList = System.IO.File.CreateText(Glob.PathService & "\eQslArchiveList.txt")
 
         Try
             ' clear them 
@@ -1156,7 +1156,7 @@ Public Class frmMain
                     eQslArchiveList.Add(objFile.Name.ToUpper)
                     lstSelecteQsl.Add(objFile.Name.ToUpper)
 
-                    file2.WriteLine(objFile.Name.ToUpper)
+                    swArchiveList.WriteLine(objFile.Name.ToUpper)
 
                 End If
 
@@ -1170,11 +1170,11 @@ Public Class frmMain
 
 
             For indexeQSL = 0 To eQslArchiveList.Count - 1
-                str3 = eQslArchiveList(indexeQSL)
+                fileName = eQslArchiveList(indexeQSL)
 
                 ' Each name needs five "_" parts and a "." in the fifth; otherwise the exception
                 ' reaches the Catch below.
-                fields = str3.Split("_")
+                fields = fileName.Split("_")
 
                 Glob.eQslArchiveListFields(indexeQSL, 0) = fields(0)
                 Glob.eQslArchiveListFields(indexeQSL, 1) = fields(1)
@@ -1185,8 +1185,8 @@ Public Class frmMain
 
             Next
 
-            file2.Flush()
-            file2.Close()
+            swArchiveList.Flush()
+            swArchiveList.Close()
 
         Catch ex As Exception
 
@@ -1194,7 +1194,7 @@ Public Class frmMain
             MessageBox.Show("Error in path eQSL Directory, restart application.", "ERROR - PopolateArrayListeQsl")
             File.Delete(Glob.SettingsPath & "\Settings.xml")
 
-            file2.Close()
+            swArchiveList.Close()
 
             Me.Close()
             Application.Exit()
@@ -1373,7 +1373,7 @@ Public Class frmMain
         Dim strPrefixList As String = String.Empty
 
         If File.Exists(fileName) = True Then File.Delete(fileName)
-        Dim sw2 As New System.IO.StreamWriter(fileName, False)
+        Dim sw As New System.IO.StreamWriter(fileName, False)
 
 
         Try
@@ -1439,7 +1439,7 @@ Public Class frmMain
                 Next
 
                 'Scrivo riga intera dalla griglia
-                sw2.WriteLine(tstr.Substring(0, tstr.Length - 1))
+                sw.WriteLine(tstr.Substring(0, tstr.Length - 1))
                 tstr = ""
 
             Next
@@ -1454,8 +1454,8 @@ Public Class frmMain
             MessageBox.Show("Procedure convert xml to text terminate.", "INFORMATION")
 
             'Chiudo permanentemente StreamWriter non + utile a runtime
-            sw2.Flush()
-            sw2.Close()
+            sw.Flush()
+            sw.Close()
 
         End Try
 
