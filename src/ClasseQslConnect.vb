@@ -52,10 +52,6 @@ Public Class ClasseQslConnect
             Return strerror
         End Try
 
-        If strFile IsNot Nothing Then
-            strFile.Close()
-        End If
-
         Return "OK"
 
     End Function
